@@ -9,6 +9,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Partial Public Class indent_storenewrequisition_aspx
     Inherits Global.StoreNewRequisition
+    Implements Global.System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 

@@ -187,7 +187,7 @@ Partial Public Class indent_storenewrequisition_aspx
     Public Sub __DataBind__control92(ByVal sender As Object, ByVal e As EventArgs)
         Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(literal.BindingContainer, RepeaterItem)
-        literal.SetDataBoundString(0, Convert.ToString(New Global.GenFunction().GetDateString(CDate(container.DataItem("ReqDate")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
+        literal.SetDataBoundString(0, Convert.ToString(New Global.Cylaza.Mediware.CAS.Core.GenFunction().GetDateString(CDate(container.DataItem("ReqDate")), "dd/MM/yyyy"), CultureInfo.CurrentCulture))
         literal.SetDataBoundString(1, Convert.ToString(StrConv(CStr(container.DataItem("ReqUser")), VbStrConv.ProperCase), CultureInfo.CurrentCulture))
         literal.SetDataBoundString(2, Convert.ToString(StrConv(CStr(IIf(container.DataItem("ReqTo") = "P", container.DataItem("PharmDesc"), container.DataItem("StoreDesc"))), VbStrConv.ProperCase), CultureInfo.CurrentCulture))
         literal.SetDataBoundString(3, Convert.ToString(IIf(container.DataItem("ReqPriprity") = "H", "<span class='Legend LGShadow Priority' title='High Priority Request' style='padding-top: 2px;padding-bottom: 2px;' ><b>High</b></span>", "<span class='Legend LGShadow LowPriority' title='Low Priority Request' style='height: 12px;    padding-top: 2px;padding-bottom: 2px;' ><b>Low</b></span>"), CultureInfo.CurrentCulture))
