@@ -22,7 +22,7 @@ nohup fastcgi-mono-server4 /applications=/:"$ROOT" /socket=tcp:127.0.0.1:"$FASTC
 sed -e "s|@PORT@|$PORT|g; s|@FASTCGI_PORT@|$FASTCGI_PORT|g; s|@ROOT@|$ROOT|g" host/nginx.conf > /tmp/store-requisition-nginx.conf
 nginx -c /tmp/store-requisition-nginx.conf
 for i in $(seq 1 60); do
-    curl -s -o /dev/null "http://127.0.0.1:$PORT/SignIn.axd" && break
+    curl -sf -o /dev/null "http://127.0.0.1:$PORT/SignIn.axd" && break
     sleep 1
 done
 echo "http://127.0.0.1:$PORT/Indent/StoreNewRequisition.aspx?Type=ST"

@@ -375,7 +375,7 @@ SkipMaxQtyCheck:
 
                             If CType(footRow.FindControl("hdnUnit"), HtmlInputHidden).Value = "N" Then
                                 CType(footRow.FindControl("Sel_Unit"), HtmlSelect).SelectedIndex = 0
-                            ElseIf CType(footRow.FindControl("hdnUnit"), HtmlInputHidden).Value = "P" Then
+                            ElseIf CType(footRow.FindControl("hdnUnit"), HtmlInputHidden).Value = "S" Then
                                 CType(footRow.FindControl("Sel_Unit"), HtmlSelect).SelectedIndex = 1
                             ElseIf CType(footRow.FindControl("hdnUnit"), HtmlInputHidden).Value = "B" Then
                                 CType(footRow.FindControl("Sel_Unit"), HtmlSelect).SelectedIndex = 2
