@@ -6,7 +6,7 @@ Partial Public Class StoreNewRequisition
     ''' </summary>
     Protected Sub RptrStoreRequestTable_ItemCreated(sender As Object, e As RepeaterItemEventArgs) Handles RptrStoreRequestTable.ItemCreated
         Dim unit As HtmlSelect = TryCast(e.Item.FindControl("Sel_Unit"), HtmlSelect)
-        If unit IsNot Nothing Then
+        If unit IsNot Nothing AndAlso RptrStoreRequestTable.DataSource IsNot Nothing Then
             unit.DataSource = unit.Items.Cast(Of ListItem).ToList()
             unit.DataTextField = "Text"
             unit.DataValueField = "Value"
