@@ -15,7 +15,7 @@ mysql -e "CREATE DATABASE IF NOT EXISTS mediware; CREATE USER IF NOT EXISTS 'med
 mysql mediware < src/App_Data/schema.sql
 mysql mediware < stubs/demo-data.sql
 
-pkill -f "fastcgi-mono-server4.exe.*$ROOT" 2>/dev/null || true
+pkill -f "fastcgi-mono-server4.exe.*tcp:127.0.0.1:$FASTCGI_PORT" 2>/dev/null || true
 [ -f /tmp/store-requisition-nginx.pid ] && kill "$(cat /tmp/store-requisition-nginx.pid)" 2>/dev/null || true
 sleep 1
 nohup fastcgi-mono-server4 /applications=/:"$ROOT" /socket=tcp:127.0.0.1:"$FASTCGI_PORT" >/tmp/store-requisition-fastcgi.log 2>&1 &
