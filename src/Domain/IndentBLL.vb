@@ -73,55 +73,53 @@ Namespace Cylaza.Mediware.CAS.Domain
                     {"@slno", slno, "@ord", order, "@it", line.Item_Code, "@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Srn_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Uom_Qty}).ExecuteNonQuery()
         End Sub
 
-        ''' <summary>Stores the header and its lines in one transaction under the next number; returns the
-        ''' header with StoreReqSlno and SrCode, or Nothing when it fails.</summary>
-        Public Function InsertRequisitionRequest(ByVal dto As StoreNewRequisitionDto) As Object
+        ''' <summary>Runs work in one transaction; False, with the failure logged, when it throws.</summary>
+        Private Function InTransaction(ByVal name As String, ByVal work As Action(Of MySqlConnection, MySqlTransaction)) As Boolean
             Using conn As MySqlConnection = Connect()
                 Dim tx As MySqlTransaction = conn.BeginTransaction()
                 Try
-                    Dim srCode As String = CStr(Command(conn, tx, NextNumberSql & " FOR UPDATE", {}).ExecuteScalar())
-                    Dim cmd As MySqlCommand = Command(conn, tx, "INSERT INTO STORE_REQ (SRC_CODE, SRD_DATE, OU_CODE, SRC_REQTO, ST_CODE, PH_CODE, SRC_TYPE, SRC_PRIORITY, SRC_USER, US_CODE, SRC_DESTMHCODE) VALUES (@sr, NOW(), @ou, @to, @st, @ph, @ty, @pr, @by, @us, @mh)",
-                                                      {"@sr", srCode, "@ou", dto.outletCode, "@to", dto.StoreRqtTo, "@st", dto.StoreCode, "@ph", dto.PharmCode, "@ty", If(dto.StoreRqsType = "", "P", dto.StoreRqsType), "@pr", dto.StoreReqPriority, "@by", dto.StoreRqtBy, "@us", dto.UserCode, "@mh", dto.StoreDestMhcode})
-                    cmd.ExecuteNonQuery()
-                    Dim slno As Long = cmd.LastInsertedId
-                    For i As Integer = 0 To dto.ReqStoreItem.Count - 1
-                        InsertLine(conn, tx, slno, i + 1, dto.ReqStoreItem(i))
-                    Next
-                    tx.Commit()
-                    dto.StoreReqSlno = CStr(slno)
-                    dto.SrCode = srCode
-                    Return dto
-                Catch ex As Exception
-                    tx.Rollback()
-                    Call New Cylaza.Mediware.CAS.Core.GenFunction().AddToLogFile("InsertRequisitionRequest", ex, "", "")
-                    Return Nothing
-                End Try
-            End Using
-        End Function
-
-        ''' <summary>Adds the lines whose DbSerialNo is "NIL" and updates the others; a line once cancelled stays cancelled.</summary>
-        Public Function UpdateRequisitionRequest(ByVal dto As StoreNewRequisitionDto) As Boolean
-            Using conn As MySqlConnection = Connect()
-                Dim tx As MySqlTransaction = conn.BeginTransaction()
-                Try
-                    Command(conn, tx, "UPDATE STORE_REQ SET SRC_PRIORITY=@pr WHERE SRN_SLNO=@slno", {"@pr", dto.StoreReqPriority, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
-                    For Each line As StoreNewRequisItem In dto.ReqStoreItem
-                        If line.DbSerialNo = "NIL" Then
-                            Dim order As Object = Command(conn, tx, "SELECT COALESCE(MAX(SRN_ORDER),0)+1 FROM STORE_REQ_ITEM WHERE SRN_SLNO=@slno", {"@slno", dto.StoreReqSlno}).ExecuteScalar()
-                            InsertLine(conn, tx, dto.StoreReqSlno, order, line)
-                        Else
-                            Command(conn, tx, "UPDATE STORE_REQ_ITEM SET SRN_REOLEVEL=@rl, SRN_REOQTY=@rq, SRN_QTY=@qty, SRN_QOH=@qoh, SRN_REMARK=@rem, SRC_UOMTYPE=@ut, SRN_UOMQTY=@uq, SRC_CANCEL=IF(SRC_CANCEL='C','C',@c) WHERE SRC_SLNO=@id AND SRN_SLNO=@slno",
-                                    {"@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Srn_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Uom_Qty, "@c", line.Src_Cancel, "@id", line.DbSerialNo, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
-                        End If
-                    Next
+                    work(conn, tx)
                     tx.Commit()
                     Return True
                 Catch ex As Exception
                     tx.Rollback()
-                    Call New Cylaza.Mediware.CAS.Core.GenFunction().AddToLogFile("UpdateRequisitionRequest", ex, "", "")
+                    Call New Cylaza.Mediware.CAS.Core.GenFunction().AddToLogFile(name, ex, "", "")
                     Return False
                 End Try
             End Using
+        End Function
+
+        ''' <summary>Stores the header and its lines in one transaction under the next number; returns the
+        ''' header with StoreReqSlno and SrCode, or Nothing when it fails.</summary>
+        Public Function InsertRequisitionRequest(ByVal dto As StoreNewRequisitionDto) As Object
+            Dim stored As Boolean = InTransaction("InsertRequisitionRequest", Sub(conn, tx)
+                Dim srCode As String = CStr(Command(conn, tx, NextNumberSql & " FOR UPDATE", {}).ExecuteScalar())
+                Dim cmd As MySqlCommand = Command(conn, tx, "INSERT INTO STORE_REQ (SRC_CODE, SRD_DATE, OU_CODE, SRC_REQTO, ST_CODE, PH_CODE, SRC_TYPE, SRC_PRIORITY, SRC_USER, US_CODE, SRC_DESTMHCODE) VALUES (@sr, NOW(), @ou, @to, @st, @ph, @ty, @pr, @by, @us, @mh)",
+                                                  {"@sr", srCode, "@ou", dto.outletCode, "@to", dto.StoreRqtTo, "@st", dto.StoreCode, "@ph", dto.PharmCode, "@ty", If(dto.StoreRqsType = "", "P", dto.StoreRqsType), "@pr", dto.StoreReqPriority, "@by", dto.StoreRqtBy, "@us", dto.UserCode, "@mh", dto.StoreDestMhcode})
+                cmd.ExecuteNonQuery()
+                For i As Integer = 0 To dto.ReqStoreItem.Count - 1
+                    InsertLine(conn, tx, cmd.LastInsertedId, i + 1, dto.ReqStoreItem(i))
+                Next
+                dto.StoreReqSlno = CStr(cmd.LastInsertedId)
+                dto.SrCode = srCode
+            End Sub)
+            Return If(stored, dto, Nothing)
+        End Function
+
+        ''' <summary>Adds the lines whose DbSerialNo is "NIL" and updates the others; a line once cancelled stays cancelled.</summary>
+        Public Function UpdateRequisitionRequest(ByVal dto As StoreNewRequisitionDto) As Boolean
+            Return InTransaction("UpdateRequisitionRequest", Sub(conn, tx)
+                Command(conn, tx, "UPDATE STORE_REQ SET SRC_PRIORITY=@pr WHERE SRN_SLNO=@slno", {"@pr", dto.StoreReqPriority, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
+                For Each line As StoreNewRequisItem In dto.ReqStoreItem
+                    If line.DbSerialNo = "NIL" Then
+                        Dim order As Object = Command(conn, tx, "SELECT COALESCE(MAX(SRN_ORDER),0)+1 FROM STORE_REQ_ITEM WHERE SRN_SLNO=@slno", {"@slno", dto.StoreReqSlno}).ExecuteScalar()
+                        InsertLine(conn, tx, dto.StoreReqSlno, order, line)
+                    Else
+                        Command(conn, tx, "UPDATE STORE_REQ_ITEM SET SRN_REOLEVEL=@rl, SRN_REOQTY=@rq, SRN_QTY=@qty, SRN_QOH=@qoh, SRN_REMARK=@rem, SRC_UOMTYPE=@ut, SRN_UOMQTY=@uq, SRC_CANCEL=IF(SRC_CANCEL='C','C',@c) WHERE SRC_SLNO=@id AND SRN_SLNO=@slno",
+                                {"@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Srn_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Uom_Qty, "@c", line.Src_Cancel, "@id", line.DbSerialNo, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
+                    End If
+                Next
+            End Sub)
         End Function
 
         Public Function CancelRequisitionRequset(ByVal dto As StoreNewRequisitionDto) As Boolean

@@ -124,6 +124,10 @@ function LoadSales() {
 }
 
 function pageLoadBaseJquery() {
+    // A store or pharmacy the server has cleared is shown as not chosen.
+    if (!$('#hdnStoreCode').val() && !$('#Sel_StoreList').is(':disabled')) $('#Sel_StoreList').val('');
+    if (!$('#hdnPharCode').val() && !$('#Sel_PharmacyList').is(':disabled')) $('#Sel_PharmacyList').val('');
+    if (PageType === 'PH') $('#Sel_StoreList').hide();
     if (window.storeRequisitionWired) return;
     window.storeRequisitionWired = true;
     $(document)
