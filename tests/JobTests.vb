@@ -67,6 +67,7 @@ Public Class JobTests
         Assert.Contains("""BOX"":""100""", store)
         Assert.Contains("""SQOH"":""" & Scalar("SELECT QOH FROM STOCK WHERE LOC_TYPE='S' AND LOC_CODE='ST01' AND IT_CODE='IT001'").ToString() & """", store)
         Assert.Contains("""STATUS"":""1""", store)
+        Assert.DoesNotContain("STATUS", b.PageMethod("GetRetrieved", "{""paramData"":{""hoCode"":""MH01"",""ouCode"":""OU01"",""medCode"":""NOSUCH"",""stCode"":""ST01"",""phCode"":""""}}"))
         Dim pharmacy = b.PageMethod("GetRetrieved", "{""paramData"":{""hoCode"":""MH01"",""ouCode"":""OU01"",""medCode"":""IT002"",""stCode"":"""",""phCode"":""PH01""}}")
         Assert.Contains("""BOX"":""30""", pharmacy)
         Assert.Contains("""SQOH"":""" & Scalar("SELECT QOH FROM STOCK WHERE LOC_TYPE='P' AND LOC_CODE='PH01' AND IT_CODE='IT002'").ToString() & """", pharmacy)
@@ -165,6 +166,13 @@ Public Class JobTests
         b.Fields("txtFromDate") = Date.Today.AddDays(1).ToString("dd/MM/yyyy")
         b.Post("btnPendingSearch")
         Assert.True(b.Says("Warning", "From date cannot be greater than to date."))
+        b.Fields("txtDocId") = "1"
+        b.Post("btnClear")
+        Assert.Equal(Date.Today.AddDays(-1).ToString("dd/MM/yyyy") & " " & Date.Today.ToString("dd/MM/yyyy") & " ", b.Fields("txtFromDate") & " " & b.Fields("txtToDate") & " " & b.Fields("txtDocId"))
+        Assert.Contains(number, b.Names("hdnDocNo").Select(Function(n) b.Fields(n)))
+        b.Fields("selClinicHistory") = "MH02"
+        b.Post("selClinicHistory")
+        Assert.Equal({"--All--", "ST03"}, b.Options("selStore"))
     End Sub
 
     <Fact>
