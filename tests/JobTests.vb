@@ -5,7 +5,7 @@ Public Class JobTests
     End Function
 
     ''' <summary>A saved requisition of Ward One to General Store with the given lines; its number.</summary>
-    Private Shared Function Saved(b As Browser, ParamArray lines As String()) As String
+    Friend Shared Function Saved(b As Browser, ParamArray lines As String()) As String
         b.Choose("ST01", "General Store")
         For i = 0 To lines.Length - 1 Step 3
             b.AddLine(lines(i), lines(i + 1), lines(i + 2))
@@ -17,11 +17,11 @@ Public Class JobTests
     End Function
 
     ''' <summary>The button of the history row that shows the number.</summary>
-    Private Shared Function HistoryButton(b As Browser, number As String, button As String) As String
+    Friend Shared Function HistoryButton(b As Browser, number As String, button As String) As String
         Return b.Names("hdnDocNo").Single(Function(n) b.Fields(n) = number).Replace("hdnDocNo", button)
     End Function
 
-    Private Shared Function Slno(number As String) As String
+    Friend Shared Function Slno(number As String) As String
         Return Scalar("SELECT SRN_SLNO FROM STORE_REQ WHERE SRC_CODE=@p0", number).ToString()
     End Function
 

@@ -1,19 +1,12 @@
 ''' <summary>The rules, branches and error paths the jobs rest on, through the page as it runs.</summary>
 Public Class RuleTests
-    Private Shared Function Save(b As Browser, code As String, qty As String) As String
-        b.Choose("ST01", "General Store")
-        b.AddLine(code, "N", qty)
-        b.Post(button:="SaveButton")
-        Return Regex.Match(b.Html, "Requisition No : (\d{6})").Groups(1).Value
-    End Function
-
     <Fact>
     Sub ShownNumberIsNotUsedUpUntilSaved()
         Dim first As New Browser("U01"), second As New Browser("U02")
         Dim shown = first.Fields("hdnReqDocId")
         Assert.Equal(shown, second.Fields("hdnReqDocId"))
-        Assert.Equal(shown, Save(first, "PCM500", "1"))
-        Assert.Equal((CInt(shown) + 1).ToString("000000"), Save(second, "PCM500", "1"))
+        Assert.Equal(shown, JobTests.Saved(first, "PCM500", "N", "1"))
+        Assert.Equal((CInt(shown) + 1).ToString("000000"), JobTests.Saved(second, "PCM500", "N", "1"))
     End Sub
 
     <Fact>
@@ -39,7 +32,7 @@ Public Class RuleTests
         b.Fields("txtFromDate") = Date.Today.AddDays(-1).ToString("dd/MM/yyyy")
         For Each pair In {("000003", "Approval Process Already Begin"), ("000004", "Requisition Rejected at Department Approval"), ("000005", "Requisition Rejected at General Approval")}
             b.Post("btnPendingSearch")
-            b.Post(button:=b.Names("hdnDocNo").Single(Function(n) b.Fields(n) = pair.Item1).Replace("hdnDocNo", "ListingimgDelete"))
+            b.Post(button:=JobTests.HistoryButton(b, pair.Item1, "ListingimgDelete"))
             Assert.True(b.Says("Warning", "Cannot Cancel Requisition, " & pair.Item2), pair.Item2)
             Assert.DoesNotContain("UserMsgBox(", b.Html)
         Next
@@ -49,9 +42,9 @@ Public Class RuleTests
     <Fact>
     Sub PendingApprovalLeavesTheRequisitionEditable()
         Dim b As New Browser("U01")
-        Dim number = Save(b, "GZR", "2")
+        Dim number = JobTests.Saved(b, "GZR", "N", "2")
         Scalar("UPDATE STORE_REQ SET SRC_APPROVE='B' WHERE SRC_CODE=@p0; SELECT 1", number)
-        Dim slno = Scalar("SELECT SRN_SLNO FROM STORE_REQ WHERE SRC_CODE=@p0", number).ToString()
+        Dim slno = JobTests.Slno(number)
         b.Open("/Indent/StoreNewRequisition.aspx?Type=ST&View=" & slno)
         Assert.DoesNotContain("$('.btnHide').hide();", b.Html)
         Scalar("UPDATE STORE_REQ SET SRC_APPROVE='D', SRC_DEPSTATUS='R' WHERE SRC_CODE=@p0; SELECT 1", number)
@@ -62,11 +55,7 @@ Public Class RuleTests
     <Fact>
     Sub RemovedLinesStayCancelledOnUpdate()
         Dim b As New Browser("U01")
-        b.Choose("ST01", "General Store")
-        b.AddLine("PCM500", "N", "3")
-        b.AddLine("GZR", "N", "4")
-        b.Post(button:="SaveButton")
-        Dim slno = Scalar("SELECT MAX(SRN_SLNO) FROM STORE_REQ").ToString()
+        Dim slno = JobTests.Slno(JobTests.Saved(b, "PCM500", "N", "3", "GZR", "N", "4"))
         b.Open("/Indent/StoreNewRequisition.aspx?Type=ST&View=" & slno)
         b.Post(button:=b.Names("DietListingimgDelete").First())
         b.Post(button:="SaveButton")
@@ -114,7 +103,7 @@ Public Class RuleTests
         Dim b As New Browser("U01")
         Dim pending = Function() Regex.Match(b.PageMethod("GetPendingQty", "{""itemCode"":""IT005"",""outletCode"":""OU01""}"), "PendingQty\\u003e([\d.]+)").Groups(1).Value
         Dim before = CDec(pending())
-        Dim number = Save(b, "PUMP", "1")
+        Dim number = JobTests.Saved(b, "PUMP", "N", "1")
         Assert.Equal(before + 1, CDec(pending()))
         Scalar("UPDATE STORE_REQ SET SRC_CANCEL='Y' WHERE SRC_CODE=@p0; SELECT 1", number)
         Assert.Equal(before, CDec(pending()))
