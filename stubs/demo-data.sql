@@ -34,6 +34,7 @@ INSERT IGNORE INTO USER_MENU VALUES ('U01','REQ_ABOVE_MAXQTY'), ('U01','ALLOW_MU
 -- Past requisitions of Ward One (to General Store unless said): open, issued, authorised, rejected at
 -- department approval, rejected at general approval, cancelled; Ward Two's issued and not yet marked;
 -- Ward One's open one to Main Pharmacy.
+-- A line's SRN_QTY is its quantity as entered, in its unit SRC_UOMTYPE (N units, S packs, B boxes); SRN_UOMQTY is that in units.
 INSERT IGNORE INTO STORE_REQ (SRN_SLNO, SRC_CODE, SRD_DATE, OU_CODE, SRC_REQTO, ST_CODE, PH_CODE, SRC_TYPE, SRC_PRIORITY, SRC_USER, US_CODE, SRC_DESTMHCODE, SRC_CANCEL, SRC_ISSUED, SRC_AUTH, SRC_APPROVE, SRC_DEPSTATUS, SRC_GENSTATUS, SRC_REJECTREASON, SRC_MARKED) VALUES
  (1,'000001',NOW() - INTERVAL 1 DAY,'OU01','S','ST01',NULL,'P','L','Asha Nair','U01','MH01','N','N','N','N',NULL,NULL,NULL,'N'),
  (2,'000002',NOW() - INTERVAL 1 DAY,'OU01','S','ST01',NULL,'P','H','Asha Nair','U01','MH01','N','Y','N','N',NULL,NULL,NULL,'Y'),
@@ -44,7 +45,7 @@ INSERT IGNORE INTO STORE_REQ (SRN_SLNO, SRC_CODE, SRD_DATE, OU_CODE, SRC_REQTO, 
  (7,'000007',NOW() - INTERVAL 2 DAY,'OU02','S','ST01',NULL,'P','L','Mary Joseph','U03','MH01','N','Y','N','N',NULL,NULL,NULL,'N'),
  (8,'000008',NOW() - INTERVAL 1 DAY,'OU01','P',NULL,'PH01','P','L','Asha Nair','U01','MH01','N','N','N','N',NULL,NULL,NULL,'N');
 INSERT IGNORE INTO STORE_REQ_ITEM (SRC_SLNO, SRN_SLNO, SRN_ORDER, IT_CODE, SRN_REOLEVEL, SRN_REOQTY, SRN_QTY, SRN_QOH, SRN_REMARK, SRC_UOMTYPE, SRN_UOMQTY, SRC_CANCEL, SRN_ISSQTY) VALUES
- (1,1,1,'IT002',0,0,60,40,'Weekly','N',60,'N',0), (2,1,2,'IT004',0,0,40,100,NULL,'S',2,'N',0),
+ (1,1,1,'IT002',0,0,60,40,'Weekly','N',60,'N',0), (2,1,2,'IT004',0,0,2,100,NULL,'S',10,'N',0),
  (3,2,1,'IT001',0,0,100,20,NULL,'N',100,'N',100),
  (4,3,1,'IT003',0,0,20,5,NULL,'N',20,'N',0),
  (5,4,1,'IT004',0,0,50,100,NULL,'N',50,'N',0),

@@ -21,6 +21,13 @@ Public Class JobTests
         Return b.Names("hdnDocNo").Single(Function(n) b.Fields(n) = number).Replace("hdnDocNo", button)
     End Function
 
+    ''' <summary>Loads the items sold from fromDay to tillDay (days from today) for 7 days, as the page's script does.</summary>
+    Friend Shared Sub LoadSales(b As Browser, fromDay As Integer, tillDay As Integer)
+        b.Fields("sel_ReqTyle") = "B" : b.Fields("hdnReqType") = "B" : b.Fields("hdnSaleDays") = "7" : b.Fields("hdnMtCode") = "0"
+        b.Fields("hdnSaleFDate") = Date.Today.AddDays(fromDay).ToString("dd/MM/yyyy") : b.Fields("hdnSaleTDate") = Date.Today.AddDays(tillDay).ToString("dd/MM/yyyy")
+        b.Post("btnLoadSales")
+    End Sub
+
     Friend Shared Function Slno(number As String) As String
         Return Scalar("SELECT SRN_SLNO FROM STORE_REQ WHERE SRC_CODE=@p0", number).ToString()
     End Function
@@ -195,16 +202,29 @@ Public Class JobTests
     <Fact>
     Sub Job12_Update()
         Dim b As New Browser("U01")
-        Dim number = Saved(b, "PCM500", "N", "5")
-        b.Open("/Indent/StoreNewRequisition.aspx?Type=ST&View=" & Slno(number))
-        b.Post(button:=b.Names("DietListingimgEdit").Single())
-        b.Entry("txt_Qty", "8")
-        b.Post(button:=b.Names("StoreReqImagebtnAdd").Single())
-        b.AddLine("GZR", "B", "2")
+        b.Choose("ST01", "General Store")
+        LoadSales(b, -10, -1)
+        Dim requisition = Slno(Saved(b))
+        Dim stored = Function() Table("SELECT IT_CODE, SRC_UOMTYPE, SRN_QTY, SRN_UOMQTY FROM STORE_REQ_ITEM WHERE SRN_SLNO=@p0 ORDER BY SRN_ORDER", requisition).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToList()
+        Dim view = "/Indent/StoreNewRequisition.aspx?Type=ST&View=" & requisition
+        Dim fromSales = stored()
+        b.Open(view)
         b.Post(button:="SaveButton")
         Assert.True(b.Says("Info", "Data saved successfully"))
-        Dim lines = Table("SELECT IT_CODE, SRN_QTY FROM STORE_REQ_ITEM WHERE SRN_SLNO=@p0 ORDER BY SRN_ORDER", Slno(number))
-        Assert.Equal("IT001 8.00|IT004 40.00", String.Join("|", lines.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1))))
+        Assert.Equal(fromSales, stored())
+        b.Open(view)
+        b.Post(button:=b.Names("DietListingimgEdit").First())
+        b.Entry("txt_Qty", "8")
+        b.Post(button:=b.Names("StoreReqImagebtnAdd").Single())
+        b.AddLine("AMX250", "B", "2")
+        b.Post(button:="SaveButton")
+        Dim edited = stored()
+        Assert.EndsWith(" N 8.00 8.00", edited.First())
+        Assert.Equal("IT002 B 2.00 60.00", edited.Last())
+        b.Open(view)
+        Assert.Equal("B 2", b.Lines("hdnMedUnit").Last() & " " & b.Lines("hdnQty").Last())
+        b.Post(button:="SaveButton")
+        Assert.Equal(edited, stored())
         Dim authorised As New Browser("U01", "Type=ST&View=3")
         authorised.AddLine("PCM500", "N", "1")
         Assert.True(authorised.Says("Warning", "Cannot Edit Entry, Check Authentication Status"))
@@ -254,12 +274,9 @@ Public Class JobTests
     Sub Job16_ItemsFromSales()
         Dim b As New Browser("U01")
         b.Choose("ST01", "General Store")
-        b.Fields("sel_ReqTyle") = "B" : b.Fields("hdnReqType") = "B"
-        b.Fields("hdnSaleFDate") = Date.Today.ToString("dd/MM/yyyy") : b.Fields("hdnSaleTDate") = Date.Today.AddDays(-10).ToString("dd/MM/yyyy") : b.Fields("hdnSaleDays") = "7" : b.Fields("hdnMtCode") = "0"
-        b.Post("btnLoadSales")
+        LoadSales(b, 0, -10)
         Assert.True(b.Says("Error", "Something went wrong"))
-        b.Fields("hdnSaleFDate") = Date.Today.AddDays(-10).ToString("dd/MM/yyyy") : b.Fields("hdnSaleTDate") = Date.Today.AddDays(-1).ToString("dd/MM/yyyy")
-        b.Post("btnLoadSales")
+        LoadSales(b, -10, -1)
         Dim expected = Table("SELECT IT_CODE, CEILING(SUM(SAN_QTY)*7/10) FROM SALES WHERE OU_CODE='OU01' AND SAD_DATE BETWEEN CURDATE()-INTERVAL 10 DAY AND CURDATE()-INTERVAL 1 DAY GROUP BY IT_CODE ORDER BY IT_CODE")
         Assert.NotEmpty(expected.Rows)
         Assert.Equal(expected.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)) & " " & CInt(r(1))).ToList(), b.Lines("hdnMedCode").Zip(b.Lines("hdnQty"), Function(c, q) c & " " & q).OrderBy(Function(x) x).ToList())

@@ -68,9 +68,10 @@ Namespace Cylaza.Mediware.CAS.Domain
                          "@ou", dto.outletCode, "@to", dto.StoreRqtTo, "@from", dto.StoreReqFromDate.Date, "@till", dto.StoreReqToDate.Date, "@sr", dto.SrCode, "@st", dto.StoreCode, "@mh", dto.StoreDestMhcode)
         End Function
 
-        Private Sub InsertLine(ByVal conn As MySqlConnection, ByVal tx As MySqlTransaction, ByVal slno As Object, ByVal order As Object, ByVal line As StoreNewRequisItem)
+        ''' <summary>Stores a line: qty, the quantity as entered in the line's unit, in SRN_QTY; uomQty in SRN_UOMQTY.</summary>
+        Private Sub InsertLine(ByVal conn As MySqlConnection, ByVal tx As MySqlTransaction, ByVal slno As Object, ByVal order As Object, ByVal line As StoreNewRequisItem, ByVal qty As Integer, ByVal uomQty As Integer)
             Command(conn, tx, "INSERT INTO STORE_REQ_ITEM (SRN_SLNO, SRN_ORDER, IT_CODE, SRN_REOLEVEL, SRN_REOQTY, SRN_QTY, SRN_QOH, SRN_REMARK, SRC_UOMTYPE, SRN_UOMQTY) VALUES (@slno, @ord, @it, @rl, @rq, @qty, @qoh, @rem, @ut, @uq)",
-                    {"@slno", slno, "@ord", order, "@it", line.Item_Code, "@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Srn_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Uom_Qty}).ExecuteNonQuery()
+                    {"@slno", slno, "@ord", order, "@it", line.Item_Code, "@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", uomQty}).ExecuteNonQuery()
         End Sub
 
         ''' <summary>Runs work in one transaction; False, with the failure logged, when it throws.</summary>
@@ -98,7 +99,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                                                   {"@sr", srCode, "@ou", dto.outletCode, "@to", dto.StoreRqtTo, "@st", dto.StoreCode, "@ph", dto.PharmCode, "@ty", If(dto.StoreRqsType = "", "P", dto.StoreRqsType), "@pr", dto.StoreReqPriority, "@by", dto.StoreRqtBy, "@us", dto.UserCode, "@mh", dto.StoreDestMhcode})
                 cmd.ExecuteNonQuery()
                 For i As Integer = 0 To dto.ReqStoreItem.Count - 1
-                    InsertLine(conn, tx, cmd.LastInsertedId, i + 1, dto.ReqStoreItem(i))
+                    InsertLine(conn, tx, cmd.LastInsertedId, i + 1, dto.ReqStoreItem(i), dto.ReqStoreItem(i).Srn_Qty, dto.ReqStoreItem(i).Uom_Qty)
                 Next
                 dto.StoreReqSlno = CStr(cmd.LastInsertedId)
                 dto.SrCode = srCode
@@ -106,17 +107,19 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return If(stored, dto, Nothing)
         End Function
 
-        ''' <summary>Adds the lines whose DbSerialNo is "NIL" and updates the others; a line once cancelled stays cancelled.</summary>
+        ''' <summary>Adds the lines whose DbSerialNo is "NIL" and updates the others; a line once cancelled stays cancelled.
+        ''' The page hands a line's quantity as entered in Uom_Qty here (in Srn_Qty to the insert), and its
+        ''' quantity in units in Srn_Qty: each goes to the column the insert gives it.</summary>
         Public Function UpdateRequisitionRequest(ByVal dto As StoreNewRequisitionDto) As Boolean
             Return InTransaction("UpdateRequisitionRequest", Sub(conn, tx)
                 Command(conn, tx, "UPDATE STORE_REQ SET SRC_PRIORITY=@pr WHERE SRN_SLNO=@slno", {"@pr", dto.StoreReqPriority, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
                 For Each line As StoreNewRequisItem In dto.ReqStoreItem
                     If line.DbSerialNo = "NIL" Then
                         Dim order As Object = Command(conn, tx, "SELECT COALESCE(MAX(SRN_ORDER),0)+1 FROM STORE_REQ_ITEM WHERE SRN_SLNO=@slno", {"@slno", dto.StoreReqSlno}).ExecuteScalar()
-                        InsertLine(conn, tx, dto.StoreReqSlno, order, line)
+                        InsertLine(conn, tx, dto.StoreReqSlno, order, line, line.Uom_Qty, line.Srn_Qty)
                     Else
                         Command(conn, tx, "UPDATE STORE_REQ_ITEM SET SRN_REOLEVEL=@rl, SRN_REOQTY=@rq, SRN_QTY=@qty, SRN_QOH=@qoh, SRN_REMARK=@rem, SRC_UOMTYPE=@ut, SRN_UOMQTY=@uq, SRC_CANCEL=IF(SRC_CANCEL='C','C',@c) WHERE SRC_SLNO=@id AND SRN_SLNO=@slno",
-                                {"@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Srn_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Uom_Qty, "@c", line.Src_Cancel, "@id", line.DbSerialNo, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
+                                {"@rl", Val(line.ReoLevel), "@rq", Val(line.ReoQty), "@qty", line.Uom_Qty, "@qoh", Val(line.Srn_Qoh), "@rem", line.StoreReqRemarks, "@ut", line.Uom_Type, "@uq", line.Srn_Qty, "@c", line.Src_Cancel, "@id", line.DbSerialNo, "@slno", dto.StoreReqSlno}).ExecuteNonQuery()
                     End If
                 Next
             End Sub)
