@@ -423,11 +423,11 @@ SkipMaxQtyCheck:
                         dr("ReoQty") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnReoQty"), HtmlInputHidden).Value
                         dr("Qty") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnQty"), HtmlInputHidden).Value
                         dr("PQty") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnPQty"), HtmlInputHidden).Value
-                        dr("QOH") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnSQOH"), HtmlInputHidden).Value
+                        dr("QOH") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnQOH"), HtmlInputHidden).Value
                         dr("UOM") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnUOM"), HtmlInputHidden).Value
                         dr("Remarks") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnRemarks"), HtmlInputHidden).Value
                         dr("Asset") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnAsset"), HtmlInputHidden).Value
-                        dr("OQOH") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnQOH"), HtmlInputHidden).Value
+                        dr("OQOH") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnSQOH"), HtmlInputHidden).Value
                         dr("Box") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnMedBoxQty"), HtmlInputHidden).Value
                         dr("MedStrips") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnMedStripQty"), HtmlInputHidden).Value
                         dr("Unit") = CType(lstStoreRequestTable.Items(iCount).FindControl("hdnMedUnit"), HtmlInputHidden).Value

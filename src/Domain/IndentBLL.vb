@@ -169,12 +169,13 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return dt.Rows.Count > 0 AndAlso Val(qty) > CDbl(dt.Rows(0)("OIN_MAXQTY"))
         End Function
 
+        ''' <summary>The requisition's lines; OQOH is the stock the page stored with the line (SRN_QOH), QOH the outlet's stock.</summary>
         Public Function GetRequestedItemList(ByVal dto As StoreNewRequisitionDto) As DataTable
             Return Query("SELECT ROW_NUMBER() OVER (ORDER BY L.SRN_ORDER) AS IndexSlno, ROW_NUMBER() OVER (ORDER BY L.SRN_ORDER) AS RowSlno, L.SRC_SLNO AS SrcSlno, L.SRC_CANCEL AS SrcCancel, L.SRN_ORDER AS OrderNo, L.IT_CODE AS ItemCode, I.ITC_DESC AS MedDesc, " &
-                         "L.SRN_REOLEVEL AS ReorderLevel, L.SRN_REOQTY AS ReorderQty, L.SRN_QTY AS ItemQty, L.SRN_QOH AS QOH, U.UNC_ALIAS, L.SRN_REMARK, I.ITC_ALIAS AS MedAlias, I.MC_CODE AS MedCatCode, C.MCC_DESC AS MedCatName, I.ITC_ASSESTITEM, COALESCE(S.QOH,0) AS OQOH, " &
+                         "L.SRN_REOLEVEL AS ReorderLevel, L.SRN_REOQTY AS ReorderQty, L.SRN_QTY AS ItemQty, L.SRN_QOH AS OQOH, U.UNC_ALIAS, L.SRN_REMARK, I.ITC_ALIAS AS MedAlias, I.MC_CODE AS MedCatCode, C.MCC_DESC AS MedCatName, I.ITC_ASSESTITEM, COALESCE(S.QOH,0) AS QOH, " &
                          "I.ITN_PACK*I.ITN_STRIPS AS BOX, I.ITN_STRIPS AS MedStrips, L.SRC_UOMTYPE, L.SRN_UOMQTY, R.SRC_APPROVE AS APPROVE, L.SRN_QTY-L.SRN_ISSQTY AS PQty, L.SRN_ISSQTY AS SupQty " &
                          "FROM STORE_REQ_ITEM L JOIN STORE_REQ R ON R.SRN_SLNO=L.SRN_SLNO JOIN ITEM I ON I.IT_CODE=L.IT_CODE JOIN MEDCATEGORY C ON C.MC_CODE=I.MC_CODE JOIN UNIT U ON U.UN_CODE=I.UN_CODE " &
-                         "LEFT JOIN STOCK S ON S.LOC_TYPE=R.SRC_REQTO AND S.LOC_CODE=IF(R.SRC_REQTO='S',R.ST_CODE,R.PH_CODE) AND S.IT_CODE=L.IT_CODE WHERE L.SRN_SLNO=@slno ORDER BY L.SRN_ORDER", "@slno", dto.StoreReqSlno)
+                         "LEFT JOIN STOCK S ON S.LOC_TYPE='O' AND S.LOC_CODE=R.OU_CODE AND S.IT_CODE=L.IT_CODE WHERE L.SRN_SLNO=@slno ORDER BY L.SRN_ORDER", "@slno", dto.StoreReqSlno)
         End Function
 
         ''' <summary>The quantity of the item still to be issued on the outlet's open requisitions; always one row.</summary>
