@@ -112,7 +112,7 @@ Partial Class StoreNewRequisition
                 div_lblOutlet.InnerText = Session("IndentOutletName")
             End If
 
-            dt.Clear()
+            If Not IsNothing(dt) Then dt.Clear()
             dt = _IndentBLL.GetJHospList(Session("HoCode"))
             If Not IsNothing(dt) Then
                 If dt.Rows.Count > 0 Then

@@ -165,6 +165,7 @@ Partial Public Class StoreNewRequisition
             End If
             Return True
         Catch ex As Exception
+            _genfun.AddToLogFile("Method : " & Reflection.MethodInfo.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function
@@ -300,6 +301,7 @@ Partial Public Class StoreNewRequisition
             End If
 
         Catch ex As Exception
+            _genfun.AddToLogFile("Method : " & Reflection.MethodInfo.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function

@@ -189,9 +189,9 @@ Partial Public Class StoreNewRequisition
                         GoTo SkipMaxQtyCheck
                     End If
 
-                    ' True means the quantity is above the maximum mapped for this item in the
-                    ' outlet held in session.
-                    If _IndentBLL.CheckForOutletItemStockMaximum(CType(rptRow.FindControl("txt_Qty"), HtmlInputText).Value, CType(rptRow.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value, CStr(Session("IndentOutletCode"))) = True Then
+                    ' True means the quantity in base units is above the maximum mapped for this
+                    ' item in the outlet held in session.
+                    If _IndentBLL.CheckForOutletItemStockMaximum(CType(rptRow.FindControl("hdnUnitQty"), HtmlInputHidden).Value, CType(rptRow.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value, CStr(Session("IndentOutletCode"))) = True Then
                         FunctionCall.RunScript(Me, "ShowError('Warning','Cannot Request Quantity greater than Maximum Quantity Allowed');", True)
                         CType(rptRow.FindControl("txt_Qty"), HtmlInputText).Focus()
                         Exit Sub

@@ -154,6 +154,7 @@ Partial Class StoreNewRequisition
             ds.Tables.Add(dt)
             Return ds.GetXml
         Catch ex As Exception
+            Call New GenFunction().AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             Return Nothing
         End Try
 
@@ -280,7 +281,7 @@ Partial Class StoreNewRequisition
                         ' A null OUN_STREREQDAYS gives 0 days, so the look-back starts today. For
                         ' example, 7 means seven days before today.
                         Dim day As Integer = IIf(IsDBNull(countList.Rows(0)("OUN_STREREQDAYS")) = True, 0, countList.Rows(0)("OUN_STREREQDAYS"))
-                        Dim fromdate As String = Format(DateTime.Today.Date.AddDays(-Val(day)), "dd/MM/yyyy")
+                        Dim fromdate As String = DateTime.Today.Date.AddDays(-Val(day)).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         Dim fromdateCheck As Date
                         _genfun.ConvertToDate(fromdate, fromdateCheck, "dd/MM/yyyy")
                         countList = New Cylaza.Mediware.CAS.Domain.IndentBLL().CheckForStoreReqPendingListDetails(fromdateCheck, day)

@@ -100,6 +100,8 @@ Public Class JobTests
         Assert.True(b.Says("Warning", "Request Item Already Added"))
         b.AddLine("CFT1G", "N", "51")
         Assert.True(b.Says("Warning", "Cannot Request Quantity greater than Maximum Quantity Allowed"))
+        b.AddLine("CFT1G", "B", "6")
+        Assert.True(b.Says("Warning", "Cannot Request Quantity greater than Maximum Quantity Allowed"))
         Assert.Equal(2, b.Lines("hdnMedCode").Count)
         Dim allowed As New Browser("U01")
         allowed.Choose("ST01", "General Store")
