@@ -29,9 +29,9 @@ Partial Class StoreNewRequisition
                             _genfun.RunScript(Me, "ShowError('Warning','Add any item')", False)
                             ' This focuses the txt_MedList input inside the repeater's last item
                             ' so the user can start adding an item.
-                            Dim head = RptrStoreRequestTable.Controls(RptrStoreRequestTable.Controls.Count() - 1)
-                            Dim header = head.Controls(0)
-                            CType(header.FindControl("txt_MedList"), HtmlInputText).Focus()
+                            Dim footer = RptrStoreRequestTable.Controls(RptrStoreRequestTable.Controls.Count() - 1)
+                            Dim footRow = footer.Controls(0)
+                            CType(footRow.FindControl("txt_MedList"), HtmlInputText).Focus()
 
                             _genfun.RunScript(Me, "disableReqFromList();", True)
 
@@ -227,12 +227,11 @@ Partial Class StoreNewRequisition
         End Try
     End Sub
     ''' <summary>
-    ''' dateToCheck holds the parsed From date and dateFromCheck the To date. Any exception logs and
-    ''' returns False.
+    ''' Any exception logs and returns False.
     ''' </summary>
     Private Function ValidatePrevData() As Boolean
         Try
-            Dim dateToCheck As Date, dateFromCheck As Date
+            Dim fromDate As Date, toDate As Date
             If txtFromDate.Value = "" Then
                 _genfun.RunScript(Me, "ShowError('Warning','Enter From Date')", False)
                 txtFromDate.Focus()
@@ -243,18 +242,18 @@ Partial Class StoreNewRequisition
                 txtToDate.Focus()
                 Return False
             End If
-            If Not _genfun.ConvertToDate(txtFromDate.Value, dateToCheck, "dd/MM/yyyy") Then
+            If Not _genfun.ConvertToDate(txtFromDate.Value, fromDate, "dd/MM/yyyy") Then
                 _genfun.RunScript(Me, "ShowError('Warning','Error in From Date')", False)
                 txtFromDate.Focus()
                 Return False
             End If
-            If Not _genfun.ConvertToDate(txtToDate.Value, dateFromCheck, "dd/MM/yyyy") Then
+            If Not _genfun.ConvertToDate(txtToDate.Value, toDate, "dd/MM/yyyy") Then
                 _genfun.RunScript(Me, "ShowError('Warning','Error in To Date')", False)
                 txtToDate.Focus()
                 Return False
             End If
             ' A negative day difference means From is after To. Equal dates pass.
-            If DateDiff("d", dateToCheck, dateFromCheck) < 0 Then
+            If DateDiff("d", fromDate, toDate) < 0 Then
                 _genfun.RunScript(Me, "ShowError('Warning','From Date cannot be greater than To Date')", False)
                 txtFromDate.Focus()
                 Return False
@@ -338,19 +337,19 @@ Partial Class StoreNewRequisition
             previousReqMaxDt = objIndentBll.GetStoreRequestionByItem(itemCode, HttpContext.Current.Session("IndentOutletCode"), HttpContext.Current.Session("HoCode"), reqto, StoreItemSortOrder.Name, "", "")
             ' IIf evaluates both branches, so the PName column is read even when reqto is "S". The
             ' result must contain that column either way.
-            Dim res = previousReqMaxDt.AsEnumerable().[Select](Function(null0) New With {
-           Key .LastReqDate = null0("reqdate"),
-           Key .Medcode = null0("medcode"),
-           Key .Medname = null0("MEDITEMNAME"),
-           Key .MaxQty = null0("maxqty"),
-           Key .TotalQty = null0("totQty"),
-           Key .avalQty = null0("avalqty"),
-           Key .Fqty = null0("fqty"),
-           Key .Sqty = null0("sqty"),
-           Key .Fixedqty = null0("fixed_qty"),
-           Key .Consignmentqty = null0("consignment_qty"),
-           Key .Retentionqty = null0("retention_qty"),
-           Key .PName = IIf(reqto = "S", "", null0("PName"))
+            Dim res = previousReqMaxDt.AsEnumerable().[Select](Function(dr) New With {
+           Key .LastReqDate = dr("reqdate"),
+           Key .Medcode = dr("medcode"),
+           Key .Medname = dr("MEDITEMNAME"),
+           Key .MaxQty = dr("maxqty"),
+           Key .TotalQty = dr("totQty"),
+           Key .avalQty = dr("avalqty"),
+           Key .Fqty = dr("fqty"),
+           Key .Sqty = dr("sqty"),
+           Key .Fixedqty = dr("fixed_qty"),
+           Key .Consignmentqty = dr("consignment_qty"),
+           Key .Retentionqty = dr("retention_qty"),
+           Key .PName = IIf(reqto = "S", "", dr("PName"))
           })
             ' The result is a JSON array with one object per row, keyed LastReqDate, Medcode and
             ' so on. On an exception the method returns Nothing.
@@ -373,11 +372,11 @@ Partial Class StoreNewRequisition
             ' A REQ_ABOVE_MAXQTY entry in the user's menu data lets the user request above maximum
             ' stock, so the per-item maximum check is skipped and every reorder row is kept.
             Dim row() As DataRow = AlldetailsData.Select("CMENU_UNIQUEID='REQ_ABOVE_MAXQTY'")
-            Dim sMultiIndent As Boolean
+            Dim aboveMaxAllowed As Boolean
             If row.Length > 0 Then
-                sMultiIndent = True
+                aboveMaxAllowed = True
             Else
-                sMultiIndent = False
+                aboveMaxAllowed = False
             End If
 
             ' Only the first character of the Type query value is used, for example "P". A missing
@@ -408,7 +407,7 @@ Partial Class StoreNewRequisition
                     ' calls for reorderSelList to carry PQTY, ADD and SupQty into ImportRow.
                     reorderSelList = reorderItems.Clone()
                     For Each dr As DataRow In reorderItems.Rows
-                        If Not sMultiIndent Then
+                        If Not aboveMaxAllowed Then
                             max_status = indentBLL.CheckForOutletItemStockMaximum(dr("QTY"), dr("MEDCODE"), HttpContext.Current.Session("IndentOutletCode"))
                         Else
                             max_status = False

@@ -27,12 +27,12 @@ Partial Public Class StoreNewRequisition
         Dim phCode As String = ""
         Dim shelfCode As String = ""
         Dim ProdBatch As String = ""
-        Dim Expone As String = ""
+        Dim Expiry As String = ""
         Dim iRowCount As Integer = "0"
 
         Try
 
-            Dim Mypension As String = objIndentBll.GetHospitalSettings.HospitalDecimal
+            Dim hospitalDecimal As String = objIndentBll.GetHospitalSettings.HospitalDecimal
 
             ' A missing key raises KeyNotFoundException, which lands in the Catch and returns
             ' STATUS 0.
@@ -45,8 +45,8 @@ Partial Public Class StoreNewRequisition
             ' A pharmacy code that is blank or only spaces falls through to the store lookup by
             ' stCode.
             If Len(Trim(phCode)) > 0 Then
-                ' shelfCode, ProdBatch and Expone are always passed as empty strings here.
-                dt = objIndentBll.MedStockFromPharmacy(phCode, ouCode, shelfCode, ProdBatch, Expone, hoCode, medCode)
+                ' shelfCode, ProdBatch and Expiry are always passed as empty strings here.
+                dt = objIndentBll.MedStockFromPharmacy(phCode, ouCode, shelfCode, ProdBatch, Expiry, hoCode, medCode)
                 ' When no row matches, the returned dictionary is empty with no STATUS key at all,
                 ' so callers must treat a missing STATUS as not found.
                 If dt.Rows.Count > 0 Then
@@ -69,7 +69,7 @@ Partial Public Class StoreNewRequisition
 
                 End If
             Else
-                dt = objIndentBll.MedStockDetailsForRequest(stCode, ouCode, shelfCode, medCode, Expone, hoCode)
+                dt = objIndentBll.MedStockDetailsForRequest(stCode, ouCode, shelfCode, medCode, Expiry, hoCode)
                 If dt.Rows.Count > 0 Then
                     retData.Add("MedDesc", dt.Rows(0).Item("MEDDESC").ToString)
                     retData.Add("MedCode", dt.Rows(0).Item("MEDCODE").ToString)
