@@ -272,7 +272,7 @@ Partial Class StoreNewRequisition
 
         Dim countList As New DataTable
         Try
-            countList = New Cylaza.Mediware.CAS.Domain.IndentBLL().CheckForStoreReqPendingList
+            countList = _IndentBLL.CheckForStoreReqPendingList
             If Not IsNothing(countList) Then
                 If countList.Rows.Count > 0 Then
                     ' A null ouc_multireq counts as "N", so the check applies.
@@ -280,10 +280,10 @@ Partial Class StoreNewRequisition
                         ' A null OUN_STREREQDAYS gives 0 days, so the look-back starts today. For
                         ' example, 7 means seven days before today.
                         Dim day As Integer = IIf(IsDBNull(countList.Rows(0)("OUN_STREREQDAYS")) = True, 0, countList.Rows(0)("OUN_STREREQDAYS"))
-                        Dim fromdate As String = DateTime.Today.Date.AddDays(-Val(day)).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim fromdate As String = DateTime.Today.Date.AddDays(-day).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                         Dim fromdateCheck As Date
                         _genfun.ConvertToDate(fromdate, fromdateCheck, "dd/MM/yyyy")
-                        countList = New Cylaza.Mediware.CAS.Domain.IndentBLL().CheckForStoreReqPendingListDetails(fromdateCheck, day)
+                        countList = _IndentBLL.CheckForStoreReqPendingListDetails(fromdateCheck, day)
                         If countList.Rows(0)("countval") > 0 Then
                             _genfun.RunScript(Me, "ShowError('Warning','Please Do Store Issue Marking ');", False)
                             Return False
@@ -328,10 +328,7 @@ Partial Class StoreNewRequisition
         Dim _genfun As New GenFunction
         Try
             Dim objIndentBll As New Cylaza.Mediware.CAS.Domain.IndentBLL
-            Dim returnStr As String
             Dim previousReqMaxDt As New DataTable
-            previousReqMaxDt = New DataTable
-            Dim strData As New StringBuilder
             Dim jss As New System.Web.Script.Serialization.JavaScriptSerializer()
             ' Outlet and HO codes come from session, not from the caller's arguments.
             previousReqMaxDt = objIndentBll.GetStoreRequestionByItem(itemCode, HttpContext.Current.Session("IndentOutletCode"), HttpContext.Current.Session("HoCode"), reqto, StoreItemSortOrder.Name, "", "")
@@ -353,8 +350,7 @@ Partial Class StoreNewRequisition
           })
             ' The result is a JSON array with one object per row, keyed LastReqDate, Medcode and
             ' so on. On an exception the method returns Nothing.
-            returnStr = jss.Serialize(res)
-            Return returnStr
+            Return jss.Serialize(res)
         Catch ex As Exception
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             Return Nothing

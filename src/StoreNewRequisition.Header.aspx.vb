@@ -33,9 +33,7 @@ Partial Class StoreNewRequisition
     ''' against the rendered controls.
     ''' </summary>
     Sub ClientSideJavaScriptExecute()
-        Dim oGenFunction As New Cylaza.Mediware.CAS.Core.GenFunction
-
-        oGenFunction.RunScript(Me, "pageLoadBaseJquery();Datepicker();SetReqType(); SetHeight();", False)
+        _genfun.RunScript(Me, "pageLoadBaseJquery();Datepicker();SetReqType(); SetHeight();", False)
     End Sub
 
     ''' <summary>
@@ -155,7 +153,6 @@ Partial Class StoreNewRequisition
     ''' </summary>
     Protected Sub ddlClinic_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ddlClinic.SelectedIndexChanged
 
-        Dim dt As New DataTable
         hdnClinic.Value = ddlClinic.SelectedValue
         hdnReqClinic.Value = ddlClinic.SelectedItem.Text
 
@@ -185,7 +182,7 @@ Partial Class StoreNewRequisition
                     If Request.QueryString("Type") = "ST" Then
                         If (_IndentBLL.GetHospitalSettings().CentralStore) Then
                             strCommand = " AND NVL(MHC_CENTRALSTORECLINIC,'N')='Y' "
-                            dtClinic = New Cylaza.Mediware.CAS.Domain.IndentBLL().GetMultiHospitalList("", "", strCommand)
+                            dtClinic = _IndentBLL.GetMultiHospitalList("", "", strCommand)
                             If dtClinic.Rows.Count > 0 Then
                                 Clinic = dtClinic(0)("MH_CODE")
                             End If

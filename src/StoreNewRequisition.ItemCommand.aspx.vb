@@ -454,9 +454,6 @@ SkipMaxQtyCheck:
                 ' pass the add check. An empty hdnUnit makes AddRow read the unit from the
                 ' dropdown again.
                 Case "ClearTxt"
-                    Dim Store As String = hdnStoreCode.Value
-                    Dim ReqTo As String = hdnRequsetFrom.Value
-
                     ''------- Repeater row /footer ------
                     Dim FootRow As Control = RptrStoreRequestTable.Controls(RptrStoreRequestTable.Controls.Count - 1).Controls(0)
                     CType(FootRow.FindControl("hidFootItemSlno"), HtmlInputHidden).Value = ""
@@ -486,9 +483,6 @@ SkipMaxQtyCheck:
                     CType(FootRow.FindControl("txt_MedCat"), HtmlInputText).Focus()
 
 
-                    Dim ReqForm As String = hdnRequsetFrom.Value
-                    Dim strReqTo As String = hdnStoreCode.Value
-                    Dim ReqSliptxt As String = hdnRequsetFrom.Value
                     FootRow = Nothing
 
 

@@ -28,7 +28,6 @@ Partial Public Class StoreNewRequisition
         Dim shelfCode As String = ""
         Dim ProdBatch As String = ""
         Dim Expiry As String = ""
-        Dim iRowCount As Integer = "0"
 
         Try
 
@@ -102,7 +101,7 @@ Partial Public Class StoreNewRequisition
     Protected Sub selClinicHistory_SelectedIndexChanged(sender As Object, e As EventArgs) Handles selClinicHistory.SelectedIndexChanged
         ' Only the first character of Type is used. A missing or empty Type throws here, and this
         ' handler has no Try.
-        setDropdownForStoreRequisitionHistory(Request.QueryString("Type").Substring(0, 1).ToString)
+        setDropdownForStoreRequisitionHistory(Request.QueryString("Type").Substring(0, 1))
         _genfun.RunScript(Me, "ChagePageView();", True)
     End Sub
     Protected Sub btnHidClear_ServerClick(sender As Object, e As EventArgs) Handles btnHidClear.ServerClick
@@ -154,8 +153,7 @@ Partial Public Class StoreNewRequisition
         Dim dt As New DataTable
         Try
             ddlMedType.Items.Clear()
-            Dim IndentBLL As New IndentBLL
-            dt = IndentBLL.GetMedType("", "")
+            dt = _IndentBLL.GetMedType("", "")
             If dt.Rows.Count > 0 Then
                 ddlMedType.DataSource = dt
                 ddlMedType.DataValueField = "MT_CODE"
@@ -179,7 +177,6 @@ Partial Public Class StoreNewRequisition
     ''' number of days, and binds those with a positive quantity to the repeater.
     ''' </summary>
     Protected Sub btnLoadSales_ServerClick(sender As Object, e As EventArgs) Handles btnLoadSales.ServerClick
-        Dim _IndentBLL As New IndentBLL
         Dim dtSales As New DataTable
         Dim dtModifiedSales As New DataTable
         Dim dtPendingQty As New DataTable
@@ -227,10 +224,7 @@ Partial Public Class StoreNewRequisition
                     dtModifiedSales = dtSales.Clone
 
                     Dim _SLNO As Integer = 0
-                    Dim _Qty, _QOH As Object
                     For Each dtrow As DataRow In dtSales.Rows
-                        _Qty = If(IsDBNull(dtrow("Qty")), 0, dtrow("Qty"))
-                        _QOH = If(IsDBNull(dtrow("QOH")), 0, dtrow("QOH"))
                         _checkRowCount += 1
                         ' Rows(0) is read without a count check, so GetpendingQty must return a
                         ' row for every item.

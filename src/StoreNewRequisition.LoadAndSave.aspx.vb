@@ -43,10 +43,9 @@ Partial Public Class StoreNewRequisition
     Sub GetStoreRequisitionHistory()
         Dim dt As New DataTable
         Dim storeDto As New StoreNewRequisitionDto
-        Dim datBLL As New SettingsBLL
         Try
             storeDto.outletCode = Session("IndentOutletCode").ToString
-            storeDto.StoreRqtTo = Request.QueryString("Type").Substring(0, 1).ToString
+            storeDto.StoreRqtTo = Request.QueryString("Type").Substring(0, 1)
             Dim dtFrom As DateTime
             Dim dtTo As DateTime
 
@@ -81,9 +80,7 @@ Partial Public Class StoreNewRequisition
             storeDto.StoreReqFromDate = dtFrom
             storeDto.StoreReqToDate = dtTo
             If txtDocId.Value.Trim <> "" Then
-                Dim tmp As String = txtDocId.Value.Trim
-                Dim len As Integer = tmp.Length
-                storeDto.SrCode = tmp.PadLeft(6, "0"c)
+                storeDto.SrCode = txtDocId.Value.Trim.PadLeft(6, "0"c)
             End If
 
             storeDto.StoreCode = selStore.Value
@@ -204,9 +201,7 @@ Partial Public Class StoreNewRequisition
             End With
 
             If objHeaderDto.ReqStoreItem.Count > 0 Then
-                Dim succCode As Object
-                succCode = _IndentBLL.InsertRequisitionRequest(objHeaderDto)
-                Return succCode
+                Return _IndentBLL.InsertRequisitionRequest(objHeaderDto)
             Else
                 Return "N"
             End If
@@ -254,7 +249,6 @@ Partial Public Class StoreNewRequisition
                 Next
             End With
 
-            Dim _IndentBLL As New IndentBLL
             oCompleted = _IndentBLL.UpdateRequisitionRequest(objHeaderDto)
 
         Catch ex As Exception
@@ -323,18 +317,16 @@ Partial Public Class StoreNewRequisition
 
             If Len(Request("Calfrom")) > 0 Then
                 If Request("Calfrom") = "TH" Then
-                    Dim _genfun1 As New GenFunction
-                    _genfun1.RunScript(Me, "$('#spHead').text('Item ');", True)
+                    CommFun.RunScript(Me, "$('#spHead').text('Item ');", True)
                 End If
             End If
 
             If Len(Request("Calfrom")) > 0 Then
                 If Request("Calfrom") = "PB" Then
-                    Dim _genfun2 As New GenFunction
                     If Request.QueryString("Type") = "ST" Then
-                        _genfun2.RunScript(Me, "$('#spHead').text('Store ');", True)
+                        CommFun.RunScript(Me, "$('#spHead').text('Store ');", True)
                     Else
-                        _genfun2.RunScript(Me, "$('#spHead').text('Pharmacy ');", True)
+                        CommFun.RunScript(Me, "$('#spHead').text('Pharmacy ');", True)
                     End If
 
                     Session("IndentOutletCode") = Session("PHCode")
@@ -369,7 +361,7 @@ Partial Public Class StoreNewRequisition
                 End If
                 GetStoreRequisitionHistory()
                 If Not IsNothing(Request.QueryString("View")) Then
-                    If Request.QueryString("View").ToString.Length > 0 Then
+                    If Request.QueryString("View").Length > 0 Then
                         CommFun.RunScript(Me, "disableReqFromList();$('#sel_ReqTyle').attr('disabled','disabled');$('#Sel_Priority').attr('disabled','disabled');", True)
 
                         If Request.QueryString("Type") = "ST" Then
@@ -378,7 +370,7 @@ Partial Public Class StoreNewRequisition
                             Sel_PharmacyList.Visible = False
                         End If
                         div_SelReqFrom.Visible = True
-                        RptrStoreRequestEdit(Request.QueryString("View").ToString)
+                        RptrStoreRequestEdit(Request.QueryString("View"))
                     Else
 
                         initializeRepeater()

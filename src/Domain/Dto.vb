@@ -46,10 +46,6 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Property HospitalDecimal As String = ""
     End Class
 
-    ''' <summary>Created by the page; none of its members is called.</summary>
-    Public Class SettingsBLL
-    End Class
-
     Public Class DialysisBLL
         Public Function GetOutlets(ByVal outletCode As String, ByVal hoCode As String) As DataTable
             Return Query("SELECT OU_CODE, OUC_DESC FROM OUTLET WHERE (@ou='' OR OU_CODE=@ou) AND (@ho='' OR MH_CODE=@ho) ORDER BY OUC_DESC", "@ou", outletCode, "@ho", hoCode)
